@@ -88,8 +88,8 @@ Public Class Landing
     End Sub
 
     ''' <summary>
-    ''' Both PlayStation entries use the "psx" folder. OTHER leaves romsystem as it was until Add
-    ''' System is clicked, even though Proccess is enabled at once.
+    ''' PlayStation 1 uses the "psx" folder and PlayStation 2 the "ps2" folder. OTHER leaves
+    ''' romsystem as it was until Add System is clicked, even though Proccess is enabled at once.
     ''' </summary>
     Private Sub GameSystem_SelectedIndexChanged(sender As Object, e As EventArgs) Handles GameSystem.SelectedIndexChanged
         runtime.Enabled = True
@@ -107,7 +107,7 @@ Public Class Landing
             Case "Sony PlayStation 1"
                 Me.romsystem = "psx"
             Case "Sony PlayStation 2"
-                Me.romsystem = "psx"
+                Me.romsystem = "ps2"
             Case "GameBoy Advanced"
                 Me.romsystem = "gba"
             Case "GameBoy Color"

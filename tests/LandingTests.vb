@@ -40,4 +40,87 @@ Public Class LandingTests
         Assert.True(landing.usbtoolbtn.Visible)
         Assert.False(landing.BrowseLoad.Enabled)
     End Sub
+
+    <Fact>
+    Sub BrowsePicksARom()
+        StandInDrive()
+        Dim rom = NewFolder() & "game.zip"
+        File.WriteAllText(rom, "rom")
+        Answer(AddressOf landing.BrowseLoad.PerformClick, Pick(rom))
+        Assert.Equal(rom, landing.romLocation.Text)
+        Assert.Equal("game.zip", landing.zipname)
+        Assert.True(landing.GameSystem.Enabled)
+        Assert.True(landing.i_fucked_up.Visible)
+    End Sub
+
+    <Fact>
+    Sub CancelledBrowseWithNoPickResets()
+        StandInDrive()
+        Answer(AddressOf landing.BrowseLoad.PerformClick, Cancel)
+        Assert.Equal("No ROM Selected!", landing.romLocation.Text)
+        Assert.False(landing.GameSystem.Enabled)
+    End Sub
+
+    <Fact>
+    Sub EachDesiredSystemSetsItsFolder()
+        Dim folders = {"snes", "nes", "n64", "nds", "psp", "psx", "ps2", "gba", "gbc", "gb"}
+        For i = 0 To folders.Length - 1
+            landing.GameSystem.SelectedIndex = i
+            Assert.Equal(folders(i), landing.romsystem)
+        Next
+        Assert.True(landing.runtime.Enabled)
+    End Sub
+
+    <Fact>
+    Sub OtherSystemIsTypedAndAdded()
+        Dim said = Answer(Sub() landing.GameSystem.SelectedIndex = landing.GameSystem.Items.IndexOf("OTHER"), OK)
+        Assert.Equal("Please use exact folder name for the system.", said.Single())
+        Assert.True(landing.gamesysother.Visible)
+        Assert.False(landing.addgamesys.Visible)
+        ClickOn(landing.gamesysother)
+        Assert.Equal("", landing.gamesysother.Text)
+        Assert.True(landing.addgamesys.Visible)
+        landing.gamesysother.Text = "segacd"
+        ClickOn(landing.gamesysother)
+        Assert.Equal("segacd", landing.gamesysother.Text)
+        landing.addgamesys.PerformClick()
+        Assert.Equal("segacd", landing.romsystem)
+    End Sub
+
+    <Fact>
+    Sub ProccessMovesTheRomOntoTheDrive()
+        Dim drive = StandInDrive()
+        Dim rom = NewFolder() & "game.zip"
+        File.WriteAllText(rom, "rom")
+        landing.romLocation.Text = rom
+        landing.zipname = "game.zip"
+        landing.GameSystem.SelectedIndex = 0
+        Dim said = Answer(AddressOf landing.runtime.PerformClick, OK)
+        Assert.Equal("ROM Migrated", said.Single())
+        Assert.Equal("rom", File.ReadAllText(drive & "retropie/roms/snes/game.zip"))
+        Assert.False(File.Exists(rom))
+        Assert.False(landing.bar.Visible)
+    End Sub
+
+    <Fact>
+    Sub ResetGoesBackToTheStart()
+        StandInDrive()
+        landing.romLocation.Text = "game.zip"
+        landing.GameSystem.Enabled = True
+        landing.GameSystem.SelectedIndex = 0
+        landing.gamesysother.Show()
+        landing.addgamesys.Show()
+        landing.i_fucked_up.Show()
+        landing.i_fucked_up.PerformClick()
+        Assert.Equal("No ROM Selected!", landing.romLocation.Text)
+        Assert.Equal("Select Game System", landing.GameSystem.Text)
+        Assert.False(landing.GameSystem.Enabled)
+        Assert.False(landing.runtime.Enabled)
+        Assert.False(landing.i_fucked_up.Visible)
+        Assert.False(landing.gamesysother.Visible)
+        Assert.False(landing.addgamesys.Visible)
+        ' The check ran again and found no stick, so the stand-in drive is gone.
+        Assert.Null(landing.drive)
+        Assert.False(landing.BrowseLoad.Enabled)
+    End Sub
 End Class

@@ -3,7 +3,8 @@ Imports System.Reflection
 ''' <summary>
 ''' Runs an action whose handler opens modal message boxes or dialogs, and answers each new one in
 ''' turn from a timer on the UI thread. Returns what each answered box said; fails when a box opens
-''' that has no answer left, when an answer fails, or when an answer was never needed.
+''' that has no answer left, when an answer fails or leaves its box open, or when an answer was
+''' never needed.
 ''' </summary>
 Friend Module Modal
     ReadOnly Property Yes As Action(Of Form) = Sub(f) f.DialogResult = DialogResult.Yes
@@ -14,18 +15,27 @@ Friend Module Modal
     ''' <summary>Types a full path into a file dialog's name box and clicks Open.</summary>
     Function Pick(path As String) As Action(Of Form)
         Return Sub(f)
-                   f.Controls.OfType(Of ComboBox)().First().Text = path
+                   f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
                    f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Open").PerformClick()
                End Sub
     End Function
 
     Function Answer(action As Action, ParamArray answers() As Action(Of Form)) As List(Of String)
-        Dim seen = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
+        Dim before = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
+        Dim seen As New List(Of Form)(before)
         Dim said As New List(Of String)
         Dim failure As Exception = Nothing
+        Dim clock = Stopwatch.StartNew()
         Using timer As New Timer With {.Interval = 50}
             AddHandler timer.Tick,
                 Sub()
+                    If clock.Elapsed.TotalSeconds > 20 Then
+                        ' An answer left its box open: close what is left rather than hang.
+                        failure = If(failure, New TimeoutException("A box stayed open: " & String.Join(", ", said)))
+                        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(o) o.Visible AndAlso Not before.Contains(o)).ToList()
+                            f.DialogResult = DialogResult.Cancel
+                        Next
+                    End If
                     Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso Not seen.Contains(f))
                     If box Is Nothing Then Return
                     seen.Add(box)
