@@ -1,23 +1,19 @@
 Imports System.IO
 
 Public Class LandingTests
-    Implements IDisposable
-
-    ReadOnly landing As New Landing
-
-    Sub New()
-        landing.Show()
-    End Sub
-
-    Sub Dispose() Implements IDisposable.Dispose
-        landing.Dispose()
-    End Sub
+    Inherits WithLanding
 
     ''' <summary>Stands in for the RPFLASH stick the way usbchker's found branch does.</summary>
     Function StandInDrive() As String
         landing.drive = NewFolder()
         landing.BrowseLoad.Enabled = True
         Return landing.drive
+    End Function
+
+    Shared Function NewRom() As String
+        Dim rom = NewFolder() & "game.zip"
+        File.WriteAllText(rom, "rom")
+        Return rom
     End Function
 
     <Fact>
@@ -44,8 +40,7 @@ Public Class LandingTests
     <Fact>
     Sub BrowsePicksARom()
         StandInDrive()
-        Dim rom = NewFolder() & "game.zip"
-        File.WriteAllText(rom, "rom")
+        Dim rom = NewRom()
         Answer(AddressOf landing.BrowseLoad.PerformClick, Pick(rom))
         Assert.Equal(rom, landing.romLocation.Text)
         Assert.Equal("game.zip", landing.zipname)
@@ -90,8 +85,7 @@ Public Class LandingTests
     <Fact>
     Sub ProccessMovesTheRomOntoTheDrive()
         Dim drive = StandInDrive()
-        Dim rom = NewFolder() & "game.zip"
-        File.WriteAllText(rom, "rom")
+        Dim rom = NewRom()
         landing.romLocation.Text = rom
         landing.zipname = "game.zip"
         landing.GameSystem.SelectedIndex = 0

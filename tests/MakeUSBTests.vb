@@ -1,21 +1,19 @@
 Imports System.IO
 
 Public Class MakeUSBTests
-    Implements IDisposable
+    Inherits WithLanding
 
-    ReadOnly landing As New Landing
     ReadOnly usb As MakeUSB
 
     Sub New()
-        landing.Show()
         landing.usbtoolbtn.PerformClick()
         usb = My.MyProject.Forms.MakeUSB
         Assert.True(usb.Visible)
     End Sub
 
-    Sub Dispose() Implements IDisposable.Dispose
+    Overrides Sub Dispose()
         usb.Close()
-        landing.Dispose()
+        MyBase.Dispose()
     End Sub
 
     ''' <summary>Stands in for a USB stick: a temp folder holding a file and a folder, in the list.</summary>

@@ -1,16 +1,10 @@
 Public Class ROMfinderTests
-    Implements IDisposable
+    Inherits WithLanding
 
-    ReadOnly landing As New Landing
-
-    Sub New()
-        landing.Show()
-    End Sub
-
-    Sub Dispose() Implements IDisposable.Dispose
+    Overrides Sub Dispose()
         ' The next test gets a new default instance, as a new run of the program would.
         My.MyProject.Forms.ROMfinder = Nothing
-        landing.Dispose()
+        MyBase.Dispose()
     End Sub
 
     ''' <summary>Answers the warning with Yes and the ROMfinder dialog with the given steps, then EXIT.</summary>
