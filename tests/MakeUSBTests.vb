@@ -48,7 +48,7 @@ Public Class MakeUSBTests
         Dim said = Answer(AddressOf usb.verifydrive.PerformClick, OK,
                           Sub(f)
                               Assert.Contains(f.Controls.Cast(Of Control)(), Function(c) c.Text = New DirectoryInfo(stick).Name)
-                              Cancel(f)
+                              Cancel.Invoke(f)
                           End Sub)
         Assert.StartsWith("PLEASE MAKE SURE", said(0))
         Assert.Equal("MAKE SURE THIS IS THE DRIVE!", said(1))
