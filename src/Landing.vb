@@ -63,7 +63,8 @@ Public Class Landing
 
     ''' <summary>
     ''' Runs on load, on the button, on reset and on every volume arrival or removal. Browse is
-    ''' enabled only while the RPFLASH drive is found.
+    ''' enabled only while the RPFLASH drive is found; without it Desired System and Proccess are
+    ''' turned off too.
     ''' </summary>
     Public Sub usbchker()
         Dim VolumeToFind As String = "RPFLASH"
@@ -78,6 +79,9 @@ Public Class Landing
             Me.usbtoolbtn.Hide()
         ElseIf IsNothing(drive) Then
             Me.usbchk.BackColor = Color.Red
+            Me.BrowseLoad.Enabled = False
+            Me.GameSystem.Enabled = False
+            Me.runtime.Enabled = False
             Me.Label4.Show()
             Me.usbtoolbtn.Show()
         End If
@@ -88,8 +92,8 @@ Public Class Landing
     End Sub
 
     ''' <summary>
-    ''' PlayStation 1 uses the "psx" folder and PlayStation 2 the "ps2" folder. OTHER leaves
-    ''' romsystem as it was until Add System is clicked, even though Proccess is enabled at once.
+    ''' PlayStation 1 uses the "psx" folder and PlayStation 2 the "ps2" folder. OTHER turns
+    ''' Proccess off until Add System sets romsystem to the typed name.
     ''' </summary>
     Private Sub GameSystem_SelectedIndexChanged(sender As Object, e As EventArgs) Handles GameSystem.SelectedIndexChanged
         runtime.Enabled = True
@@ -116,6 +120,7 @@ Public Class Landing
                 Me.romsystem = "gb"
             Case "OTHER"
                 gamesysother.Show()
+                runtime.Enabled = False
                 MsgBox("Please use exact folder name for the system.")
         End Select
 
@@ -127,10 +132,14 @@ Public Class Landing
         bar.Value = 50
         ' With drive "E:\" and system "snes" this moves the file to
         ' "E:\retropie/roms/snes/game.zip". The file is moved, not copied, so the source is gone
-        ' afterwards.
-        My.Computer.FileSystem.MoveFile(Me.romLocation.Text, drive & "retropie/roms/" & romsystem & "/" & zipname)
-        bar.Value = 100
-        MsgBox("ROM Migrated")
+        ' afterwards. If a file of that name is already there, or the move fails, nothing is moved.
+        Try
+            My.Computer.FileSystem.MoveFile(Me.romLocation.Text, drive & "retropie/roms/" & romsystem & "/" & zipname)
+            bar.Value = 100
+            MsgBox("ROM Migrated")
+        Catch ex As Exception
+            MsgBox("Failed: " & ex.Message)
+        End Try
         bar.Hide()
 
     End Sub
@@ -146,6 +155,7 @@ Public Class Landing
 
     Private Sub addgamesys_Click(sender As Object, e As EventArgs) Handles addgamesys.Click
         Me.romsystem = gamesysother.Text
+        runtime.Enabled = True
     End Sub
 
     Private Sub i_fucked_up_Click(sender As Object, e As EventArgs) Handles i_fucked_up.Click

@@ -35,6 +35,14 @@ Public Class LandingTests
         Assert.True(landing.Label4.Visible)
         Assert.True(landing.usbtoolbtn.Visible)
         Assert.False(landing.BrowseLoad.Enabled)
+        ' The stick is pulled out after a system was chosen: the check turns the steps off again.
+        StandInDrive()
+        landing.GameSystem.Enabled = True
+        landing.GameSystem.SelectedIndex = 0
+        landing.usbchker()
+        Assert.False(landing.BrowseLoad.Enabled)
+        Assert.False(landing.GameSystem.Enabled)
+        Assert.False(landing.runtime.Enabled)
     End Sub
 
     <Fact>
@@ -68,6 +76,7 @@ Public Class LandingTests
 
     <Fact>
     Sub OtherSystemIsTypedAndAdded()
+        landing.GameSystem.SelectedIndex = 0
         Dim said = Answer(Sub() landing.GameSystem.SelectedIndex = landing.GameSystem.Items.IndexOf("OTHER"), OK)
         Assert.Equal("Please use exact folder name for the system.", said.Single())
         Assert.True(landing.gamesysother.Visible)
@@ -75,15 +84,17 @@ Public Class LandingTests
         ClickOn(landing.gamesysother)
         Assert.Equal("", landing.gamesysother.Text)
         Assert.True(landing.addgamesys.Visible)
+        Assert.False(landing.runtime.Enabled)
         landing.gamesysother.Text = "segacd"
         ClickOn(landing.gamesysother)
         Assert.Equal("segacd", landing.gamesysother.Text)
         landing.addgamesys.PerformClick()
         Assert.Equal("segacd", landing.romsystem)
+        Assert.True(landing.runtime.Enabled)
     End Sub
 
     <Fact>
-    Sub ProccessMovesTheRomOntoTheDrive()
+    Sub ProccessMovesTheRomOntoTheDriveOrSaysItFailed()
         Dim drive = StandInDrive()
         Dim rom = NewRom()
         landing.romLocation.Text = rom
@@ -93,6 +104,13 @@ Public Class LandingTests
         Assert.Equal("ROM Migrated", said.Single())
         Assert.Equal("rom", File.ReadAllText(drive & "retropie/roms/snes/game.zip"))
         Assert.False(File.Exists(rom))
+        Assert.False(landing.bar.Visible)
+        ' The same name is already on the stick: both files stay as they were.
+        File.WriteAllText(rom, "new")
+        said = Answer(AddressOf landing.runtime.PerformClick, OK)
+        Assert.StartsWith("Failed", said.Single())
+        Assert.Equal("new", File.ReadAllText(rom))
+        Assert.Equal("rom", File.ReadAllText(drive & "retropie/roms/snes/game.zip"))
         Assert.False(landing.bar.Visible)
     End Sub
 
