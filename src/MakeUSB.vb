@@ -55,9 +55,14 @@ Public Class MakeUSB
                 ' The combo text can be typed by hand, so only an exact match with a listed
                 ' removable drive name is passed to Format.
                 If driveList.Items.Contains(dSEL) Then
-                    ' Wait is False, so this returns once the process starts.
-                    Shell("Format " & dSEL, AppWinStyle.MinimizedFocus, False, -1)
-                    MsgBox("drive formatted")
+                    ' Waits for Format to end, and reports success only when it exits with 0.
+                    Dim formatRun = Process.Start(New ProcessStartInfo("Format", dSEL) With {.UseShellExecute = False})
+                    formatRun.WaitForExit()
+                    If formatRun.ExitCode = 0 Then
+                        MsgBox("drive formatted")
+                    Else
+                        MsgBox("Failed")
+                    End If
                 Else
                     MsgBox("Failed")
                 End If

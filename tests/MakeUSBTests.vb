@@ -56,17 +56,16 @@ Public Class MakeUSBTests
     End Sub
 
     <Fact>
-    Sub FormatYesEmptiesAListedDrive()
+    Sub FormatYesEmptiesAListedDriveOrSaysItFailed()
         Dim stick = StandInStick()
         usb.frmtdrv.Enabled = True
         Dim said = Answer(AddressOf usb.frmtdrv.PerformClick, Yes, OK, OK)
         Assert.Equal("drive formatted", said.Last())
-        ' Shell does not wait for the stand-in Format to finish.
-        Dim clock = Stopwatch.StartNew()
-        While Directory.EnumerateFileSystemEntries(stick).Any() AndAlso clock.Elapsed.TotalSeconds < 20
-            Threading.Thread.Sleep(100)
-        End While
         Assert.Empty(Directory.EnumerateFileSystemEntries(stick))
+        ' The listed stick was pulled out, so Format fails.
+        Directory.Delete(stick)
+        said = Answer(AddressOf usb.frmtdrv.PerformClick, Yes, OK, OK)
+        Assert.Equal("Failed", said.Last())
     End Sub
 
     <Fact>
