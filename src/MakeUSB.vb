@@ -56,13 +56,14 @@ Public Class MakeUSB
                 ' removable drive name is passed to Format.
                 If driveList.Items.Contains(dSEL) Then
                     ' Waits for Format to end, and reports success only when it exits with 0.
-                    Dim formatRun = Process.Start(New ProcessStartInfo("Format", dSEL) With {.UseShellExecute = False})
-                    formatRun.WaitForExit()
-                    If formatRun.ExitCode = 0 Then
-                        MsgBox("drive formatted")
-                    Else
-                        MsgBox("Failed")
-                    End If
+                    Using formatRun = Process.Start(New ProcessStartInfo("Format", dSEL) With {.UseShellExecute = False})
+                        formatRun.WaitForExit()
+                        If formatRun.ExitCode = 0 Then
+                            MsgBox("drive formatted")
+                        Else
+                            MsgBox("Failed")
+                        End If
+                    End Using
                 Else
                     MsgBox("Failed")
                 End If
