@@ -5,7 +5,7 @@ Imports System.IO
 Public Class Landing
     Public romsystem As String
     Public drive As String
-    Public zipname As String
+    Public romname As String
 
     Private Sub ROMfind_Click(sender As Object, e As EventArgs) Handles ROMfind.Click
 
@@ -42,8 +42,7 @@ Public Class Landing
             If .ShowDialog = Windows.Forms.DialogResult.OK Then
 
                 romLocation.Text = .FileName
-                Dim kv As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(.FileName)
-                zipname = kv.Name
+                romname = My.Computer.FileSystem.GetFileInfo(.FileName).Name
             End If
             GameSystem.Enabled = True
         End With
@@ -134,7 +133,7 @@ Public Class Landing
         ' "E:\retropie/roms/snes/game.zip". The file is moved, not copied, so the source is gone
         ' afterwards. If a file of that name is already there, or the move fails, nothing is moved.
         Try
-            My.Computer.FileSystem.MoveFile(Me.romLocation.Text, drive & "retropie/roms/" & romsystem & "/" & zipname)
+            My.Computer.FileSystem.MoveFile(Me.romLocation.Text, drive & "retropie/roms/" & romsystem & "/" & romname)
             bar.Value = 100
             MsgBox("ROM Migrated")
         Catch ex As Exception

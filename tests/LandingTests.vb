@@ -51,7 +51,7 @@ Public Class LandingTests
         Dim rom = NewRom()
         Answer(AddressOf landing.BrowseLoad.PerformClick, Pick(rom))
         Assert.Equal(rom, landing.romLocation.Text)
-        Assert.Equal("game.zip", landing.zipname)
+        Assert.Equal("game.zip", landing.romname)
         Assert.True(landing.GameSystem.Enabled)
         Assert.True(landing.i_fucked_up.Visible)
     End Sub
@@ -98,7 +98,7 @@ Public Class LandingTests
         Dim drive = StandInDrive()
         Dim rom = NewRom()
         landing.romLocation.Text = rom
-        landing.zipname = "game.zip"
+        landing.romname = "game.zip"
         landing.GameSystem.SelectedIndex = 0
         Dim said = Answer(AddressOf landing.runtime.PerformClick, OK)
         Assert.Equal("ROM Migrated", said.Single())
