@@ -205,22 +205,16 @@ Public Class Landing
 
                     If deviceType = DBT_DEVTYP_VOLUME Then
 
-                        Dim m_strDrive As String
-
-                        Dim vol As DEV_BROADCAST_VOLUME = New DEV_BROADCAST_VOLUME
-
-                        vol = CType(Marshal.PtrToStructure(M.LParam, GetType(DEV_BROADCAST_VOLUME)), DEV_BROADCAST_VOLUME)
+                        Dim vol As DEV_BROADCAST_VOLUME = CType(Marshal.PtrToStructure(M.LParam, GetType(DEV_BROADCAST_VOLUME)), DEV_BROADCAST_VOLUME)
 
                         ' Zero flags mean the media-change and network-volume bits are both clear.
                         If vol.Dbcv_Flags = 0 Then
                             For i As Integer = 0 To 20
                                 ' Bit n of the unit mask stands for drive letter A plus n, so a
-                                ' mask of 16 (2^4) gives "E:\". Only a mask with exactly one bit
+                                ' mask of 16 (2^4) is drive E. Only a mask with exactly one bit
                                 ' set matches, and only letters A to U are tried.
                                 If Math.Pow(2, i) = vol.Dbcv_Unitmask Then
-                                    m_strDrive = Chr(Asc("A") + i) & ":\"
-                                    ' The drive is found again by its label, so the letter worked
-                                    ' out above is not what sets drive.
+                                    ' The drive is found again by its label, not by this letter.
                                     usbchker()
                                     Exit For
                                 End If
@@ -235,16 +229,11 @@ Public Class Landing
 
                     If deviceType = DBT_DEVTYP_VOLUME Then
 
-                        Dim m_strDrive As String
-
-                        Dim vol As DEV_BROADCAST_VOLUME = New DEV_BROADCAST_VOLUME
-
-                        vol = CType(Marshal.PtrToStructure(M.LParam, GetType(DEV_BROADCAST_VOLUME)), DEV_BROADCAST_VOLUME)
+                        Dim vol As DEV_BROADCAST_VOLUME = CType(Marshal.PtrToStructure(M.LParam, GetType(DEV_BROADCAST_VOLUME)), DEV_BROADCAST_VOLUME)
 
                         If vol.Dbcv_Flags = 0 Then
                             For i As Integer = 0 To 20
                                 If Math.Pow(2, i) = vol.Dbcv_Unitmask Then
-                                    m_strDrive = Chr(Asc("A") + i) & ":\"
                                     usbchker()
                                     Exit For
                                 End If
