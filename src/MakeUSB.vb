@@ -46,7 +46,7 @@ Public Class MakeUSB
     End Sub
 
     Private Sub frmtdrv_Click(sender As Object, e As EventArgs) Handles frmtdrv.Click
-        Dim dSEL As String = (Me.driveList.Text)
+        Dim dSEL As String = Me.driveList.Text
         Dim dialr As DialogResult
         dialr = MessageBox.Show("Are you sure you want to format drive " & dSEL & " ? All data will be lost.", "Warning...", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
         If dialr = DialogResult.Yes Then
